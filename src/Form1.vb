@@ -188,7 +188,7 @@ Public Class Form1
         labelspacing.Margins.Right = 0
         labelspacing.Margins.Top = 0
         labelspacing.Margins.Bottom = 0
-        labelspacing.PaperSize = New Printing.PaperSize("Letter", 9, 11)
+        labelspacing.PaperSize = New Printing.PaperSize("Letter", 850, 1100)
         PrintDocumentLabels1.DefaultPageSettings = labelspacing
 
         If Not (PrintDocumentLabels1.PrinterSettings.IsValid) Then
@@ -229,7 +229,7 @@ Public Class Form1
             Dim row As Integer = 1
             ' Stray line-break characters and tabs are stripped, and blank pieces, such as the one
             ' after the last AppendLine, are skipped.
-            For Each subItem As String In item.Split(ControlChars.CrLf)
+            For Each subItem As String In item.Split(ControlChars.CrLf.ToCharArray)
                 Dim value = subItem.Replace(vbTab, String.Empty).Trim
                 If value.Length = 0 Then
                     Continue For
@@ -269,10 +269,10 @@ Public Class Form1
             If MyExtensions.IsMono And pagerow > 7 Then
                 Exit Sub
             End If
-            ' A page holds the header block plus 40 rows (pagerow 3 to 42). The printed rows are
-            ' then removed from index 1 on, keeping the header at index 0, so the next page starts
-            ' with the header and the remaining rows.
-            If pagerow = 43 And pagerow < data.Count Then
+            ' A page holds the header block plus 40 rows (pagerow 3 to 42). When blocks remain after
+            ' these 41, the printed rows are removed from index 1 on, keeping the header at index 0,
+            ' so the next page starts with the header and the remaining rows.
+            If pagerow = 43 And data.Count > 41 Then
                 For i As Byte = 1 To 40
                     data.RemoveAt(1)
                 Next
