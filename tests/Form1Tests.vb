@@ -1,5 +1,3 @@
-Imports R = LoanCalculator.My.Resources.Resources
-
 ''' <summary>
 ''' The jobs of Form1: the schedule, its rules, the mode, the CSV export and printing.
 ''' </summary>
