@@ -234,9 +234,11 @@ Public Class Form1
                 If value.Length = 0 Then
                     Continue For
                 End If
-                e.Graphics.DrawString(String.Concat(String.Concat(String.Concat(String.Concat(String.Concat(My.Resources.PrintLoanAmount & txtAmount.Text, My.Resources.PrintRate),
+                Using titleFont As New System.Drawing.Font(My.Resources.PaintFontFamily, 11)
+                    e.Graphics.DrawString(String.Concat(String.Concat(String.Concat(String.Concat(String.Concat(My.Resources.PrintLoanAmount & txtAmount.Text, My.Resources.PrintRate),
                                  txtRate.Text), My.Resources.PrintNumberOfMonths),
-                                 txtYears.Text), My.Resources.PrintTaxSavings, If(chkTaxSave.Checked, My.Resources.PrintTaxSavingsAmount & txtTaxSaving.Text, String.Empty)), New System.Drawing.Font(My.Resources.PaintFontFamily, 11), System.Drawing.Brushes.Black, 85, 15)
+                                 txtYears.Text), My.Resources.PrintTaxSavings, If(chkTaxSave.Checked, My.Resources.PrintTaxSavingsAmount & txtTaxSaving.Text, String.Empty)), titleFont, System.Drawing.Brushes.Black, 85, 15)
+                End Using
 
                 Dim fmt As StringFormat = New StringFormat
                 ' The first entry is the column header block, drawn as taller grey cells in bold.
@@ -247,14 +249,18 @@ Public Class Form1
                     fmt.Alignment = System.Drawing.StringAlignment.Far
 
                     e.Graphics.FillRectangle(System.Drawing.Brushes.LightGray, bg)
-                    e.Graphics.DrawString(value, New System.Drawing.Font(My.Resources.PaintFontFamily, 9, FontStyle.Bold), System.Drawing.Brushes.Black, rec, fmt)
+                    Using headerFont As New System.Drawing.Font(My.Resources.PaintFontFamily, 9, FontStyle.Bold)
+                        e.Graphics.DrawString(value, headerFont, System.Drawing.Brushes.Black, rec, fmt)
+                    End Using
                     e.Graphics.DrawRectangle(System.Drawing.Pens.Black, Rectangle.Round(bg))
                 Else
                     Dim bg As System.Drawing.RectangleF = New System.Drawing.RectangleF(row * 85, 15 + (pagerow * 25), 85, 25)
                     Dim rec As System.Drawing.RectangleF = New System.Drawing.RectangleF(row * 85 - 5, 15 + (pagerow * 25) + 5, 85, 25)
                     fmt.Alignment = System.Drawing.StringAlignment.Far
 
-                    e.Graphics.DrawString(value, New System.Drawing.Font(My.Resources.PaintFontFamily, 9), System.Drawing.Brushes.Black, rec, fmt)
+                    Using cellFont As New System.Drawing.Font(My.Resources.PaintFontFamily, 9)
+                        e.Graphics.DrawString(value, cellFont, System.Drawing.Brushes.Black, rec, fmt)
+                    End Using
                     e.Graphics.DrawRectangle(System.Drawing.Pens.Black, Rectangle.Round(bg))
                 End If
                 row += 1
@@ -291,8 +297,9 @@ Public Class Form1
         Dim saveCsv As New SaveFileDialog
         saveCsv.Filter = My.Resources.SaveFileDialogFilter
         If saveCsv.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim csvWriter As New StreamWriter(saveCsv.FileName, False)
+            Dim csvWriter As StreamWriter = Nothing
             Try
+                csvWriter = New StreamWriter(saveCsv.FileName, False)
                 Dim line As New StringBuilder
                 For Each col As ColumnHeader In lvDetails.Columns
                     line.Append(col.Text & My.Resources.DividerCSVFile)
@@ -319,7 +326,7 @@ Public Class Form1
                 End If
             Catch ex As Exception
                 ' ошибка
-                csvWriter.Close()
+                csvWriter?.Close()
                 MsgBox(ex.Message, MsgBoxStyle.Information, My.Resources.ApplicationTitle)
             End Try
         End If

@@ -59,7 +59,9 @@ Module Driver
                     Dim nameBox = dialog.Controls.OfType(Of ComboBox).FirstOrDefault(
                         Function(box) box.GetType() Is GetType(ComboBox) AndAlso box.DropDownStyle = ComboBoxStyle.DropDown)
                     If nameBox IsNot Nothing Then nameBox.Text = fileName
-                    dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "OK" OrElse b.Text = "Save").PerformClick()
+                    ' Clicked after the tick ends, so that a box which the click opens is answered too.
+                    Dim answer = dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "OK" OrElse b.Text = "Save")
+                    dialog.BeginInvoke(New MethodInvoker(AddressOf answer.PerformClick))
                 Next
             End Sub
         timer.Start()

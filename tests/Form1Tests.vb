@@ -79,6 +79,18 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub ExcelReportsAFileThatIsInUse()
+        Using form = ShowForm("1")
+            Dim csvPath = Path.GetTempFileName()
+            Using inUse As New FileStream(csvPath, FileMode.Open, FileAccess.Read, FileShare.None)
+                Dim messages = ClickAndAnswer(form, form.Button2, csvPath)
+                Assert.Contains(csvPath, messages.Last())
+            End Using
+            File.Delete(csvPath)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PrintAndExcelNeedASchedule()
         Using form = ShowForm()
             Dim firstMonths As New List(Of String)
