@@ -72,45 +72,45 @@ Public Class Form1
         lvDetails.Items.Clear()
 
         'declare variables
-        Dim myInt, totalInt, totalPrincipal, totalPayment, curMonthPayment As Decimal
-        Dim paymentSchedule, curMonthTaxSave, curMonthIntPayment As String
-        Dim monthScheduleLoadBalance, curMonthLoan As String
+        Dim interest, totalInt, totalPrincipal, totalPayment, curMonthPayment As Decimal
+        Dim monthlyPayment, curMonthTaxSave, curMonthPrincipal As String
+        Dim curMonthRemainingBalance, curMonthAfterTax As String
         Dim curMonthInt, curMonthLoanBalance As String
         Dim monthCount As Integer
 
         curMonthPayment = calculate(interestRate, numberOfMonths, loanAmount)
 
         ' The fixed payment is formatted once and reused for every row except the last.
-        paymentSchedule = Format(curMonthPayment, "#,##0.00")
+        monthlyPayment = Format(curMonthPayment, "#,##0.00")
         curMonthLoanBalance = Format(loanAmount, "#,##0.00")
 
         For monthCount = 1 To numberOfMonths
 
             ' Interest is the month's opening balance times the monthly rate, rounded to cents.
             ' For example, 10,000 at 0.01 gives 100.00.
-            myInt = Math.Round(Convert.ToDouble(loanAmount) * interestRate, 2)
+            interest = Math.Round(Convert.ToDouble(loanAmount) * interestRate, 2)
             ' The last month pays the remaining balance plus its interest, so the balance ends at
             ' exactly zero and absorbs the rounding in the fixed payment.
             If monthCount = numberOfMonths Then
-                curMonthPayment = loanAmount + myInt
-                paymentSchedule = Format(curMonthPayment, "#,##0.00")
+                curMonthPayment = loanAmount + interest
+                monthlyPayment = Format(curMonthPayment, "#,##0.00")
             End If
 
-            totalPrincipal += curMonthPayment - myInt
-            totalInt += myInt
+            totalPrincipal += curMonthPayment - interest
+            totalInt += interest
             totalPayment += curMonthPayment
 
-            loanAmount = loanAmount - (curMonthPayment - myInt)
+            loanAmount = loanAmount - (curMonthPayment - interest)
 
-            curMonthInt = Format(myInt, "#,##0.00")
-            curMonthIntPayment = Format(curMonthPayment - myInt, "#,##0.00")
-            monthScheduleLoadBalance = Format(loanAmount, "#,##0.00")
+            curMonthInt = Format(interest, "#,##0.00")
+            curMonthPrincipal = Format(curMonthPayment - interest, "#,##0.00")
+            curMonthRemainingBalance = Format(loanAmount, "#,##0.00")
 
             'tax save
-            curMonthTaxSave = Format((myInt * taxSaveRate) / 100, "#,##0.00")
+            curMonthTaxSave = Format((interest * taxSaveRate) / 100, "#,##0.00")
             ' The after-tax amount is parsed back from the formatted payment and saving strings.
             ' The tax saving is a percent of the interest: 100.00 interest at 13 gives 13.00.
-            curMonthLoan = Format((CDec(paymentSchedule) - CDec(curMonthTaxSave)), "#,##0.00")
+            curMonthAfterTax = Format((CDec(monthlyPayment) - CDec(curMonthTaxSave)), "#,##0.00")
 
             'create new item
             Dim monthItem As ListViewItem = lvDetails.Items.Add(monthCount.ToString)
@@ -119,12 +119,12 @@ Public Class Form1
             ' Principal, Interest, Remaining Balance, Tax Savings, After the tax savings.
             With monthItem
                 .SubItems.Add(curMonthLoanBalance)
-                .SubItems.Add(paymentSchedule)
-                .SubItems.Add(curMonthIntPayment)
+                .SubItems.Add(monthlyPayment)
+                .SubItems.Add(curMonthPrincipal)
                 .SubItems.Add(curMonthInt)
-                .SubItems.Add(monthScheduleLoadBalance)
+                .SubItems.Add(curMonthRemainingBalance)
                 .SubItems.Add(curMonthTaxSave)
-                .SubItems.Add(curMonthLoan)
+                .SubItems.Add(curMonthAfterTax)
             End With
             ' This becomes the next row's opening balance, after the current row has shown the old
             ' one.
