@@ -183,13 +183,13 @@ Public Class Form1
         PrintDocumentLabels1.DocumentName = My.Resources.ApplicationTitle
         PrintDocumentLabels1.PrinterSettings.PrinterName = PrintDialog1.PrinterSettings.PrinterName
 
-        Dim labelspacing As New Printing.PageSettings
-        labelspacing.Margins.Left = 0
-        labelspacing.Margins.Right = 0
-        labelspacing.Margins.Top = 0
-        labelspacing.Margins.Bottom = 0
-        labelspacing.PaperSize = New Printing.PaperSize("Letter", 850, 1100)
-        PrintDocumentLabels1.DefaultPageSettings = labelspacing
+        Dim pageSetup As New Printing.PageSettings
+        pageSetup.Margins.Left = 0
+        pageSetup.Margins.Right = 0
+        pageSetup.Margins.Top = 0
+        pageSetup.Margins.Bottom = 0
+        pageSetup.PaperSize = New Printing.PaperSize("Letter", 850, 1100)
+        PrintDocumentLabels1.DefaultPageSettings = pageSetup
 
         If Not (PrintDocumentLabels1.PrinterSettings.IsValid) Then
             MsgBox(My.Resources.MsgBoxNotValidPrinter, MsgBoxStyle.Information, My.Resources.ApplicationTitle)
@@ -201,17 +201,17 @@ Public Class Form1
         For i As Integer = 1 To PrintDialog1.PrinterSettings.Copies
 
             Dim printData As New Collection(Of String)
-            Dim stTitle As New StringBuilder
+            Dim block As New StringBuilder
             For Each col As ColumnHeader In lvDetails.Columns
-                stTitle.AppendLine(col.Text)
+                block.AppendLine(col.Text)
             Next
-            printData.Add(stTitle.ToString)
+            printData.Add(block.ToString)
             For Each item As ListViewItem In lvDetails.Items
-                stTitle = New StringBuilder
+                block = New StringBuilder
                 For Each SubItem As ListViewItem.ListViewSubItem In item.SubItems
-                    stTitle.AppendLine(SubItem.Text)
+                    block.AppendLine(SubItem.Text)
                 Next
-                printData.Add(stTitle.ToString)
+                printData.Add(block.ToString)
             Next
             PrintDocumentLabels1.Data = printData
             PrintDocumentLabels1.Print()
@@ -235,9 +235,9 @@ Public Class Form1
                     Continue For
                 End If
                 Using titleFont As New System.Drawing.Font(My.Resources.PaintFontFamily, 11)
-                    e.Graphics.DrawString(String.Concat(String.Concat(String.Concat(String.Concat(String.Concat(My.Resources.PrintLoanAmount & txtAmount.Text, My.Resources.PrintRate),
-                                 txtRate.Text), My.Resources.PrintNumberOfMonths),
-                                 txtYears.Text), My.Resources.PrintTaxSavings, If(chkTaxSave.Checked, My.Resources.PrintTaxSavingsAmount & txtTaxSaving.Text, String.Empty)), titleFont, System.Drawing.Brushes.Black, 85, 15)
+                    e.Graphics.DrawString(My.Resources.PrintLoanAmount & txtAmount.Text & My.Resources.PrintRate &
+                                 txtRate.Text & My.Resources.PrintNumberOfMonths &
+                                 txtYears.Text & My.Resources.PrintTaxSavings & If(chkTaxSave.Checked, My.Resources.PrintTaxSavingsAmount & txtTaxSaving.Text, String.Empty), titleFont, System.Drawing.Brushes.Black, 85, 15)
                 End Using
 
                 Dim fmt As StringFormat = New StringFormat
