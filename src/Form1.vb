@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Drawing.Rectangle
 Imports System.Text
 Imports System.Drawing.Printing
 Imports System.Collections.ObjectModel
@@ -88,7 +87,7 @@ Public Class Form1
 
             ' Interest is the month's opening balance times the monthly rate, rounded to cents.
             ' For example, 10,000 at 0.01 gives 100.00.
-            interest = Math.Round(Convert.ToDouble(loanAmount) * interestRate, 2)
+            interest = Math.Round(loanAmount * interestRate, 2)
             ' The last month pays the remaining balance plus its interest, so the balance ends at
             ' exactly zero and absorbs the rounding in the fixed payment.
             If monthCount = numberOfMonths Then
